@@ -15,7 +15,7 @@ Public Partial Class Form1
 		Me.openFileDialog1.InitialDirectory = path.Substring(0, path.Length - 3) + "skin"
 		Me.openFileDialog1.ShowDialog()
 		If Me.openFileDialog1.FileName <> "" Then
-			LorlatoDotNet.LoadSkinFile(Me.openFileDialog1.FileName, "")
+			MiteRex.LoadSkinFile(Me.openFileDialog1.FileName, "")
 		End If
 	End Sub
 End Class

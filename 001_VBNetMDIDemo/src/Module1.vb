@@ -4,7 +4,7 @@ Module Module1
     Public Sub main()
         ' Skin load failures are ignored, so startup continues.
         On Error Resume Next
-        Call LorlatoDotNet.LoadSkinFile("..\skin\RedStyle.rss", "")
+        Call MiteRex.LoadSkinFile("..\skin\RedStyle.rss", "")
         frmmain = New Form1
         ' Blocks until the form closes; Main returns afterward.
         frmmain.ShowDialog()

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports LorlatoDotNet
+Imports MiteRex
 
 Public Class Form1
     Private Sub button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles button2.Click
@@ -16,7 +16,7 @@ Public Class Form1
         openFileDialog1.ShowDialog()
         If openFileDialog1.FileName <> "" Then
 
-            LorlatoDotNet.LoadSkinFile(openFileDialog1.FileName, "")
+            MiteRex.LoadSkinFile(openFileDialog1.FileName, "")
         End If
     End Sub
     Private Sub hScrollBar1_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles hScrollBar1.Scroll

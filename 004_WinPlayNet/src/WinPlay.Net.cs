@@ -40,21 +40,21 @@ namespace WinPlay.Net
             this.InitializeComponent();
             // Each skin call takes a native handle, and reading Handle creates the window, so
             // these calls must follow InitializeComponent.
-            LorlatoDotNet.SetShapeWindowSkin(base.Handle, 100);
-            LorlatoDotNet.SetWindowSkinResID(this.BtnClose.Handle, 0x65);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Btn_Min.Handle, 0x66);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Btn_Max.Handle, 0x67);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Btn_Sys.Handle, 50);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Btn_Stop.Handle, 200);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Btn_Prv.Handle, 0xc9);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Btn_Next.Handle, 0xca);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Btn_Play.Handle, 0xcb);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Btn_Open.Handle, 0xcc);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Btn_EQ.Handle, 0xcd);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Btn_PlayList.Handle, 0xce);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Btn_Lyc.Handle, 0xcf);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Check_Mute.Handle, 300);
-            LorlatoDotNet.SetWindowSkinResID(this.Play_Static_Info.Handle, 400);
+            MiteRex.SetShapeWindowSkin(base.Handle, 100);
+            MiteRex.SetWindowSkinResID(this.BtnClose.Handle, 0x65);
+            MiteRex.SetWindowSkinResID(this.Play_Btn_Min.Handle, 0x66);
+            MiteRex.SetWindowSkinResID(this.Play_Btn_Max.Handle, 0x67);
+            MiteRex.SetWindowSkinResID(this.Play_Btn_Sys.Handle, 50);
+            MiteRex.SetWindowSkinResID(this.Play_Btn_Stop.Handle, 200);
+            MiteRex.SetWindowSkinResID(this.Play_Btn_Prv.Handle, 0xc9);
+            MiteRex.SetWindowSkinResID(this.Play_Btn_Next.Handle, 0xca);
+            MiteRex.SetWindowSkinResID(this.Play_Btn_Play.Handle, 0xcb);
+            MiteRex.SetWindowSkinResID(this.Play_Btn_Open.Handle, 0xcc);
+            MiteRex.SetWindowSkinResID(this.Play_Btn_EQ.Handle, 0xcd);
+            MiteRex.SetWindowSkinResID(this.Play_Btn_PlayList.Handle, 0xce);
+            MiteRex.SetWindowSkinResID(this.Play_Btn_Lyc.Handle, 0xcf);
+            MiteRex.SetWindowSkinResID(this.Play_Check_Mute.Handle, 300);
+            MiteRex.SetWindowSkinResID(this.Play_Static_Info.Handle, 400);
         }
 
         private void BtnClose_Click(object sender, EventArgs e)
@@ -64,7 +64,7 @@ namespace WinPlay.Net
 
         private void button1_Click(object sender, EventArgs e)
         {
-            LorlatoDotNet.SetShapeWindowSkin(base.Handle, 100);
+            MiteRex.SetShapeWindowSkin(base.Handle, 100);
         }
 
         protected override void Dispose(bool disposing)
@@ -321,7 +321,7 @@ namespace WinPlay.Net
                 return;
             }
             this.formPlaylist.listBox1.Visible = true;
-            LorlatoDotNet.SetWindowSkinResID(this.formPlaylist.listBox1.Handle, 0x259);
+            MiteRex.SetWindowSkinResID(this.formPlaylist.listBox1.Handle, 0x259);
         }
 
         /// <summary>
