@@ -73,7 +73,7 @@ static SkinToolBar toolBarBlock;
 
 /* The windows handed to the engine and their resource ids. */
 struct skinnedWindow { void *hWnd; int nResID; };
-struct skinnedWindow skinnedWindows[256];
+struct skinnedWindow skinnedWindows[1024];
 int skinnedWindowCount;
 
 static const struct entry *find(const char *name)
@@ -223,8 +223,14 @@ void *GetParentDC(void *hWnd)
 
 void SetWindowSkinResID(void *hWnd, int nResID)
 {
-    if (skinnedWindowCount < 256)
-        skinnedWindows[skinnedWindowCount++] = (struct skinnedWindow){ hWnd, nResID };
+    int i = 0;
+    while (i < skinnedWindowCount && skinnedWindows[i].hWnd != hWnd)
+        i++;
+    if (i == 1024)
+        return;
+    skinnedWindows[i] = (struct skinnedWindow){ hWnd, nResID };
+    if (i == skinnedWindowCount)
+        skinnedWindowCount++;
 }
 
 int SetShapeWindowSkin(void *hWnd, int nResID)
