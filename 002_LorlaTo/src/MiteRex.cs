@@ -254,6 +254,7 @@ public class MiteRex : IMiteRex
             LLabel.Paint += new PaintEventHandler(statusbarrender.OnPaint);
             LLabel.MouseEnter += new EventHandler(statusbarrender.MouseEnter);
             LLabel.MouseLeave += new EventHandler(statusbarrender.MouseLeave);
+            LLabel.MouseHover += new EventHandler(statusbarrender.MouseHover);
             // The renderer keeps the label's handle so its handlers can find the control they
             // paint.
             statusbarrender.bind = control.Handle;
