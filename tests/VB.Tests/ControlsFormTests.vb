@@ -26,7 +26,7 @@ Public Class ControlsFormTests
             Dim dialog As OpenFileDialog = Hidden(Of OpenFileDialog)(form, "_openFileDialog1")
             Dim choose As Button = Hidden(Of Button)(form, "_button1")
             Dim folder As String = AnswerFileDialog(dialog, SkinFile("Ares.rss"), AddressOf choose.PerformClick)
-            Assert.Equal(Application.StartupPath.Substring(0, Application.StartupPath.Length - 3) & "skin", folder)
+            Assert.Equal(SkinFolder(), folder)
             Assert.Equal(&HF0E8E0, LoadedTextColour())
 
             MiteRex.LoadSkinFile(SkinFile("jarilo.rss"), "")

@@ -35,9 +35,13 @@ Module Driver
         Return folder
     End Function
 
-    ' The skin file of that name in the repository's skin folder, beside bin/.
+    ' The repository's skin folder, beside bin/.
+    Function SkinFolder() As String
+        Return IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "skin"))
+    End Function
+
     Function SkinFile(name As String) As String
-        Return IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "skin", name))
+        Return IO.Path.Combine(SkinFolder(), name)
     End Function
 
     ' The text colour of the menu block that the engine builds from the loaded skin.

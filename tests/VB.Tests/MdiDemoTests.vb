@@ -24,7 +24,7 @@ Public Class MdiDemoTests
             Dim dialog As OpenFileDialog = Hidden(Of OpenFileDialog)(form, "_openFileDialog1")
             Dim changeSkin As ToolStripButton = Hidden(Of ToolStripButton)(form, "_toolStripButton4")
             Dim folder As String = AnswerFileDialog(dialog, SkinFile("ThallOS.rss"), AddressOf changeSkin.PerformClick)
-            Assert.Equal(Application.StartupPath.Substring(0, Application.StartupPath.Length - 3) & "skin", folder)
+            Assert.Equal(SkinFolder(), folder)
             Assert.Equal(&HF5E5F3, LoadedTextColour())
         End Using
     End Sub
