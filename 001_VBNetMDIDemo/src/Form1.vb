@@ -7,7 +7,7 @@ Public Partial Class Form1
 		Me.toolStripProgressBar2.Value += 10
 	End Sub
 	
-	Private Sub toolStripButton4_Click(sender As Object, e As EventArgs) Handles toolStripButton4.Click
+	Private Sub toolStripButton4_Click(sender As Object, e As EventArgs) Handles toolStripButton4.Click, toolStripMenuItem4.Click
 		' Cleared so a cancelled dialog leaves it empty and no theme loads.
 		Me.openFileDialog1.FileName = ""
 		Dim path As Object = Application.StartupPath
@@ -17,5 +17,39 @@ Public Partial Class Form1
 		If Me.openFileDialog1.FileName <> "" Then
 			MiteRex.LoadSkinFile(Me.openFileDialog1.FileName, "")
 		End If
+	End Sub
+
+	Private Sub newtCtrlNToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles newtCtrlNToolStripMenuItem.Click, toolStripButton1.Click
+		Dim child As New Form()
+		child.MdiParent = Me
+		child.Show()
+	End Sub
+
+	Private Sub exitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles exitToolStripMenuItem.Click
+		Me.Close()
+	End Sub
+
+	Private Sub tileVerticalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles tileVerticalToolStripMenuItem.Click
+		Me.LayoutMdi(MdiLayout.TileVertical)
+	End Sub
+
+	Private Sub tileHorizontalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles tileHorizontalToolStripMenuItem.Click
+		Me.LayoutMdi(MdiLayout.TileHorizontal)
+	End Sub
+
+	Private Sub cascadeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles cascadeToolStripMenuItem.Click
+		Me.LayoutMdi(MdiLayout.Cascade)
+	End Sub
+
+	' Each item of the Skin menu is named after a skin file in the folder that ChangeSkin opens.
+	Private Sub rToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles rToolStripMenuItem.Click, rToolStripMenuItem1.Click, rToolStripMenuItem2.Click, thallOSrssToolStripMenuItem.Click
+		Dim path As String = Application.StartupPath
+		MiteRex.LoadSkinFile(IO.Path.Combine(path.Substring(0, path.Length - 3) + "skin", CType(sender, ToolStripItem).Text), "")
+	End Sub
+
+	Private Sub allControlsTestToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles allControlsTestToolStripMenuItem.Click, toolStripButton2.Click
+		Dim controls As New VBNETControl.Form1()
+		controls.MdiParent = Me
+		controls.Show()
 	End Sub
 End Class

@@ -28,4 +28,65 @@ Public Class MdiDemoTests
             Assert.Equal(&HF5E5F3, LoadedTextColour())
         End Using
     End Sub
+
+    Private Shared Sub Click(form As Form1, item As String)
+        Hidden(Of ToolStripItem)(form, "_" & item).PerformClick()
+    End Sub
+
+    <Fact>
+    Sub NewMakesEmptyChildWindowsThatTheWindowMenuArranges()
+        Using form As New Form1()
+            form.Show()
+            Click(form, "newtCtrlNToolStripMenuItem")
+            Click(form, "toolStripButton1")
+            Dim children As Form() = form.MdiChildren
+            Assert.Equal(2, children.Length)
+            Assert.Empty(children(1).Controls)
+
+            Click(form, "tileVerticalToolStripMenuItem")
+            Assert.Equal(children(0).Top, children(1).Top)
+            Assert.NotEqual(children(0).Left, children(1).Left)
+            Click(form, "tileHorizontalToolStripMenuItem")
+            Assert.Equal(children(0).Left, children(1).Left)
+            Assert.NotEqual(children(0).Top, children(1).Top)
+            Click(form, "cascadeToolStripMenuItem")
+            Assert.Equal(children(1).Left - children(0).Left, children(1).Top - children(0).Top)
+            Assert.NotEqual(children(0).Left, children(1).Left)
+        End Using
+    End Sub
+
+    <Fact>
+    Sub ExitClosesTheMainWindow()
+        Dim form As New Form1()
+        form.Show()
+        Click(form, "exitToolStripMenuItem")
+        Assert.True(form.IsDisposed)
+    End Sub
+
+    <Fact>
+    Sub SkinMenuLoadsEachNamedSkinFromTheSkinFolder()
+        Using form As New Form1()
+            form.Show()
+            For Each skin In {("rToolStripMenuItem", 0), ("rToolStripMenuItem1", &HF0E8E0), ("thallOSrssToolStripMenuItem", &HF5E5F3), ("rToolStripMenuItem2", &HFFFFFF)}
+                Click(form, skin.Item1)
+                Assert.Equal(skin.Item2, LoadedTextColour())
+            Next
+
+            Dim changeRss As ToolStripItem = Hidden(Of ToolStripItem)(form, "_toolStripMenuItem4")
+            Dim folder As String = AnswerFileDialog(Hidden(Of OpenFileDialog)(form, "_openFileDialog1"), SkinFile("Ares.rss"), AddressOf changeRss.PerformClick)
+            Assert.Equal(SkinFolder(), folder)
+            Assert.Equal(&HF0E8E0, LoadedTextColour())
+        End Using
+    End Sub
+
+    <Fact>
+    Sub ControlsCommandsOpenTheControlsFormAsAChild()
+        Using form As New Form1()
+            form.Show()
+            Click(form, "allControlsTestToolStripMenuItem")
+            Click(form, "toolStripButton2")
+            Assert.Equal(2, form.MdiChildren.Length)
+            Assert.All(form.MdiChildren, Sub(child) Assert.IsType(Of VBNETControl.Form1)(child))
+        End Using
+    End Sub
 End Class
