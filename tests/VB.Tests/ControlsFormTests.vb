@@ -2,6 +2,11 @@ Imports VBNETControl
 
 Public Class ControlsFormTests
     <Fact>
+    Sub StartShowsTheForm()
+        Assert.True(Start(GetType(Form1)))
+    End Sub
+
+    <Fact>
     Sub ScrollBarDrivesProgressBar()
         Using form As New Form1()
             Dim bar As HScrollBar = Hidden(Of HScrollBar)(form, "_hScrollBar1")

@@ -35,6 +35,28 @@ Module Driver
         Return folder
     End Function
 
+    ' Runs the program of that main form from its entry point, as its start command does, and
+    ' closes the form once it is shown. Answers whether it was.
+    Function Start(mainForm As Type) As Boolean
+        Dim shown As Boolean = False
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                For Each open As Form In Application.OpenForms
+                    If open.GetType() Is mainForm AndAlso open.Visible Then
+                        timer.Stop()
+                        shown = True
+                        open.Close()
+                        Return
+                    End If
+                Next
+            End Sub
+        timer.Start()
+        mainForm.Assembly.EntryPoint.Invoke(Nothing, If(mainForm.Assembly.EntryPoint.GetParameters().Length = 0, Nothing, {New String() {}}))
+        timer.Dispose()
+        Return shown
+    End Function
+
     ' The repository's skin folder, beside bin/.
     Function SkinFolder() As String
         Return IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "skin"))

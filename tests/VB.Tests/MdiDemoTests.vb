@@ -2,6 +2,13 @@ Imports VBNetMDIDemo
 
 Public Class MdiDemoTests
     <Fact>
+    Sub StartLoadsTheRedSkinAndShowsTheMainWindow()
+        MiteRex.LoadSkinFile(SkinFile("Ares.rss"), "")
+        Assert.True(Start(GetType(Form1)))
+        Assert.Equal(&HFFFFFF, LoadedTextColour())
+    End Sub
+
+    <Fact>
     Sub StatusBarTimerAddsTenAndStartsAgainAfterAHundred()
         Using form As New Form1()
             Dim timer As Timer = Hidden(Of Timer)(form, "_timer1")
