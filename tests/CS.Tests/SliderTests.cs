@@ -6,6 +6,13 @@ using static Driver;
 /// <summary>The player's seek bar (Max 100, 282x10 once shown, a thumb frame 10 wide).</summary>
 public class SliderTests
 {
+    static SliderNet SeekBar(Form1 player)
+    {
+        player.Show();
+        Application.DoEvents();
+        return Hidden<SliderNet>(player, "sliderNet1");
+    }
+
     static void Mouse(SliderNet bar, string what, int x)
     {
         Raise(bar, what, new MouseEventArgs(MouseButtons.Left, 1, x, 5, 0));
@@ -26,9 +33,7 @@ public class SliderTests
     {
         using (var player = new Form1())
         {
-            player.Show();
-            Application.DoEvents();
-            var bar = Hidden<SliderNet>(player, "sliderNet1");
+            var bar = SeekBar(player);
             Assert.Equal(0, Frame(bar));
 
             Mouse(bar, "OnMouseDown", 55);
@@ -55,9 +60,7 @@ public class SliderTests
     {
         using (var player = new Form1())
         {
-            player.Show();
-            Application.DoEvents();
-            var bar = Hidden<SliderNet>(player, "sliderNet1");
+            var bar = SeekBar(player);
             Mouse(bar, "OnMouseDown", 55);
             Mouse(bar, "OnMouseUp", 55);
             Mouse(bar, "OnMouseDown", 281);
