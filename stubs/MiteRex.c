@@ -116,8 +116,8 @@ int LoadSkinFromResource(void *hInstance, const char *pszResourceType, const cha
     char path[4096];
     dladdr((void *)LoadSkinFromResource, &info);
     snprintf(path, sizeof path, "%s", info.dli_fname);
-    char *slash = strrchr(path, '/');
-    snprintf(slash ? slash + 1 : path, sizeof path - (slash ? slash + 1 - path : 0), "%s", pszFileName);
+    char *folderEnd = strrchr(path, '/') + 1;
+    snprintf(folderEnd, sizeof path - (folderEnd - path), "%s", pszFileName);
     return LoadSkinFile(path, pszPassWord);
 }
 

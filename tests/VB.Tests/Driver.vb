@@ -52,7 +52,7 @@ Module Driver
                 Next
             End Sub
         timer.Start()
-        mainForm.Assembly.EntryPoint.Invoke(Nothing, If(mainForm.Assembly.EntryPoint.GetParameters().Length = 0, Nothing, {New String() {}}))
+        mainForm.Assembly.EntryPoint.Invoke(Nothing, Nothing)
         timer.Dispose()
         Return shown
     End Function
