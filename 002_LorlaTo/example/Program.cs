@@ -12,7 +12,7 @@ static class Program
     [STAThread]
     static void Main(string[] args)
     {
-        MiteRex.LoadSkinFile(args.Length > 0 ? args[0] : @"..\skin\RedStyle.rss", "");
+        bool skinned = MiteRex.LoadSkinFile(args.Length > 0 ? args[0] : @"..\skin\RedStyle.rss", "");
 
         var file = new ToolStripMenuItem("File");
         file.DropDownItems.Add("New");
@@ -36,15 +36,19 @@ static class Program
         var form = new Form { Text = "LorlaTo example", ClientSize = new Size(360, 160) };
         form.Controls.AddRange(new Control[] { link, toolBar, menu, status });
         form.MainMenuStrip = menu;
-        var engine = new MiteRex();
-        foreach (Control control in form.Controls)
+        // The engine skins windows only while a skin is loaded.
+        if (skinned)
         {
-            engine.GetClassNameHwnd(control.Handle);
-        }
-        // .NET hands a strip's renderer on to the drop-downs it makes for its items; Mono does not.
-        foreach (ToolStripDropDownItem item in new ToolStripDropDownItem[] { file, dropDown, split })
-        {
-            item.DropDown.Renderer = item.Owner.Renderer;
+            var engine = new MiteRex();
+            foreach (Control control in form.Controls)
+            {
+                engine.GetClassNameHwnd(control.Handle);
+            }
+            // .NET hands a strip's renderer on to the drop-downs it makes for its items; Mono does not.
+            foreach (ToolStripDropDownItem item in new ToolStripDropDownItem[] { file, dropDown, split })
+            {
+                item.DropDown.Renderer = item.Owner.Renderer;
+            }
         }
         Application.Run(form);
     }
