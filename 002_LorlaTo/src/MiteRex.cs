@@ -174,7 +174,7 @@ public class MiteRex : IMiteRex
         if (msg == 2000)
         {
             Control control = Control.FromHandle(wParam);
-            String className = TypeDescriptor.GetClassName(control);
+            String className = control == null ? null : TypeDescriptor.GetClassName(control);
             return Marshal.StringToHGlobalAnsi(className);
         }
 
@@ -197,23 +197,23 @@ public class MiteRex : IMiteRex
     /// </summary>
     public String GetClassNameHwnd(IntPtr hWnd)
     {
-        // A zero handle only shows a message box. Execution then continues with the same handle.
+        // A zero handle first shows a message box. It then gets no class name (null), as does any
+        // handle with no .NET control behind it.
         if (hWnd == IntPtr.Zero)
         {
             MessageBox.Show("error window's handle");
         }
 
         Control control = Control.FromHandle(hWnd);
-        String s = TypeDescriptor.GetClassName(control);
+        String s = control == null ? null : TypeDescriptor.GetClassName(control);
         if (s == "System.Windows.Forms.MenuStrip")
         {
-            // The menu images are built once per skin load. b_skinMenu stays true until
-            // LoadSkinFile or LoadSkinFromResource clears it, and the renderer is assigned only
-            // inside this block.
+            // Every menu strip gets the renderer. The menu images are built once per skin load:
+            // b_skinMenu stays true until LoadSkinFile or LoadSkinFromResource clears it.
+            MenuStrip MStrip = control as MenuStrip;
+            MStrip.Renderer = new LorlaTo.SkinRenderDotNet.CustomStatusStripRenderer();
             if (!b_skinMenu)
             {
-                MenuStrip MStrip = control as MenuStrip;
-                MStrip.Renderer = new LorlaTo.SkinRenderDotNet.CustomStatusStripRenderer();
                 // The native block for resource type 3000, ID 0, is read with the SkinMenuStrip
                 // layout, so that struct must match the native one byte for byte.
                 IntPtr pskinMenu = MiteRex.GetSkinResStruct(3000, (int)0);
@@ -225,11 +225,10 @@ public class MiteRex : IMiteRex
         }
         else if (s == "System.Windows.Forms.ToolStrip")
         {
+            ToolStrip TStrip = control as ToolStrip;
+            TStrip.Renderer = new LorlaTo.SkinRenderDotNet.CustomStatusStripRenderer();
             if (!b_skinToolBar)
             {
-                ToolStrip TStrip = control as ToolStrip;
-                TStrip.Renderer = new LorlaTo.SkinRenderDotNet.CustomStatusStripRenderer();
-
                 // Resource type 4000, ID 0, is read with the SkinToolBar layout and cached once
                 // per skin load, in the same way as the menu.
                 IntPtr pskinToolBar = MiteRex.GetSkinResStruct(4000, (int)0);
@@ -339,6 +338,7 @@ public class MiteRex : IMiteRex
             , bTotalStretch, 0xff00ff, true, ref srcRC);
 
         objectGraph.ReleaseHdc();
+        objectGraph.Dispose();
         // This variant places the copied region at rect's own position, so menu items share one
         // background aligned to rectAll. DrawMenuBackGround below places it at the origin instead.
         gc.DrawImage(ObjectBitmap, rect.X, rect.Y,rect,GraphicsUnit.Pixel);
@@ -373,6 +373,7 @@ public class MiteRex : IMiteRex
             , bTotalStretch,0xff00ff,true, ref srcRC);
 
         objectGraph.ReleaseHdc();
+        objectGraph.Dispose();
         // The slice cut from rect is drawn at (0,0). For example, rect (10,0,40,20) copies source
         // columns 10 to 50 to destination columns 0 to 40.
         gc.DrawImage(ObjectBitmap, 0, 0,rect,GraphicsUnit.Pixel);
@@ -427,9 +428,13 @@ public class MiteRex : IMiteRex
             // (0,0): x = (16-5)/2-2 = 3 and y = (16-3)/2+1 = 7.
             Int32 y = rect.Y + (rect.Height - 3) / 2 + 1;
 
-            gc.DrawLine(new Pen(color, 1), x, y, x + 4, y);
-            gc.DrawLine(new Pen(color, 1), x + 1, y + 1, x + 3, y + 1);
-            gc.FillEllipse(new SolidBrush(color), x + 2, y + 1, 1, 2);
+            using (Pen pen = new Pen(color, 1))
+            using (SolidBrush brush = new SolidBrush(color))
+            {
+                gc.DrawLine(pen, x, y, x + 4, y);
+                gc.DrawLine(pen, x + 1, y + 1, x + 3, y + 1);
+                gc.FillEllipse(brush, x + 2, y + 1, 1, 2);
+            }
         }
         else if (arrow == ArrowStyle.ArrowOverflow)
         {
@@ -443,18 +448,22 @@ public class MiteRex : IMiteRex
             // x = 5 and y = 6+1+3 = 10.
             Int32 y = rect.Y + (rect.Height - 3) / 2 + 1 + 3;
 
-            gc.DrawLine(new Pen(Color.Black, 1), x, y, x + 4, y);
+            gc.DrawLine(Pens.Black, x, y, x + 4, y);
             // This second line, offset one pixel right and down in a light colour, is drawn
             // beneath the black line as its highlight.
-            gc.DrawLine(new Pen(Color.WhiteSmoke, 1), x + 1, y + 1, x + 5, y + 1);
+            gc.DrawLine(Pens.WhiteSmoke, x + 1, y + 1, x + 5, y + 1);
 
             x = rect.X + (rect.Width - 5) / 2;
             // The arrow proper sits 3 px below the bar. For a 16×16 rect: y = 6+4+3 = 13.
             y = rect.Y + (rect.Height - 3) / 2 + 4 + 3;
 
-            gc.DrawLine(new Pen(color, 1), x, y, x + 4, y);
-            gc.DrawLine(new Pen(color, 1), x + 1, y + 1, x + 3, y + 1);
-            gc.FillEllipse(new SolidBrush(color), x + 2, y + 1, 1, 2);
+            using (Pen pen = new Pen(color, 1))
+            using (SolidBrush brush = new SolidBrush(color))
+            {
+                gc.DrawLine(pen, x, y, x + 4, y);
+                gc.DrawLine(pen, x + 1, y + 1, x + 3, y + 1);
+                gc.FillEllipse(brush, x + 2, y + 1, 1, 2);
+            }
         }
     }
 
@@ -574,11 +583,13 @@ namespace LorlaTo
                 , bTotalStretch, 0xff00ff, true, ref srcRC);
 
                     objectGraph.ReleaseHdc();
+                    objectGraph.Dispose();
 
                     // ImageObject is replaced by a new GDI bitmap handle created from the rendered
                     // image. GDI handles are not collected by .NET and are released only with
                     // DeleteObject.
                     this.ImageObject = ObjectBitmap.GetHbitmap();
+                    ObjectBitmap.Dispose();
 
                 }
             }
@@ -643,23 +654,23 @@ namespace LorlaTo
                 public void InstanceImage()
                 {
                     Background.InstanceImage();
-                    // foreach hands out copies of struct elements, so InstanceImage runs on each
-                    // copy.
-                    foreach (SkinImageBase skinimagebase in ToolBarItem)
+                    // Each array element is reached by index, so InstanceImage updates the element
+                    // itself and not a copy.
+                    for (int i = 0; i < ToolBarItem.Length; i++)
                     {
-                        skinimagebase.InstanceImage();
+                        ToolBarItem[i].InstanceImage();
                     }
-                    foreach (SkinImageBase skinimagebase in DropdownLeft)
+                    for (int i = 0; i < DropdownLeft.Length; i++)
                     {
-                        skinimagebase.InstanceImage();
+                        DropdownLeft[i].InstanceImage();
                     }
-                    foreach (SkinImageBase skinimagebase in DropdownRight)
+                    for (int i = 0; i < DropdownRight.Length; i++)
                     {
-                        skinimagebase.InstanceImage();
+                        DropdownRight[i].InstanceImage();
                     }
-                    foreach (SkinImageBase skinimagebase in DropdownArrow)
+                    for (int i = 0; i < DropdownArrow.Length; i++)
                     {
-                        skinimagebase.InstanceImage();
+                        DropdownArrow[i].InstanceImage();
                     }
                     SeparatorImage.InstanceImage();
                     SeparatorImageHorz.InstanceImage();
@@ -669,10 +680,11 @@ namespace LorlaTo
             }
 
             /// <summary>
-            /// The fixed Size of 10148 bytes must equal the native block returned for type 3000.
+            /// The fixed Size of 10180 bytes, the fields' total with SkinImageBase at 316, must equal
+            /// the native block returned for type 3000.
             /// Adding or resizing a field changes the offsets of everything after it.
             /// </summary>
-            [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Ansi, Pack = 1, Size = 10148)]
+            [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Ansi, Pack = 1, Size = 10180)]
             unsafe public struct SkinMenuStrip
             {
 
@@ -771,23 +783,23 @@ namespace LorlaTo
                     MenuBarBk.InstanceImage();
                     MenuBarBkInactive.InstanceImage();
 
-                    // As in SkinToolBar, each array element is handled as a copy taken by foreach.
-                    foreach (SkinImageBase skinimagebase in MenuBarItem)
+                    // As in SkinToolBar, each array element is updated in place by index.
+                    for (int i = 0; i < MenuBarItem.Length; i++)
                     {
-                        skinimagebase.InstanceImage();
+                        MenuBarItem[i].InstanceImage();
                     }
-                    foreach (SkinImageBase skinimagebase in MDIRestore)
+                    for (int i = 0; i < MDIRestore.Length; i++)
                     {
-                        skinimagebase.InstanceImage();
+                        MDIRestore[i].InstanceImage();
                     }
-                    foreach (SkinImageBase skinimagebase in MDIMin)
+                    for (int i = 0; i < MDIMin.Length; i++)
                     {
-                        skinimagebase.InstanceImage();
+                        MDIMin[i].InstanceImage();
                     }
 
-                    foreach (SkinImageBase skinimagebase in MDIClose)
+                    for (int i = 0; i < MDIClose.Length; i++)
                     {
-                        skinimagebase.InstanceImage();
+                        MDIClose[i].InstanceImage();
                     }
 
 

@@ -308,7 +308,7 @@ namespace LorlaTo
 							e.Item.ForeColor = ColorTranslator.FromWin32(MiteRex.skinMenu.TextHighlighted.clrText );
 						}
 						
-						ToolStripDropDownMenu stripDrop =  (ToolStripDropDownMenu)e.ToolStrip;
+						ToolStripDropDown stripDrop =  (ToolStripDropDown)e.ToolStrip;
 						Rectangle rcb = GetMenuBackGroundRect(stripDrop);
 						Rectangle rc = GetMenuItemRect(stripDrop,e.Item);
 						ToolStripItem item = e.Item;
@@ -338,7 +338,7 @@ namespace LorlaTo
 					}
 					else
 					{
-						ToolStripDropDownMenu stripDrop = (ToolStripDropDownMenu)e.ToolStrip;
+						ToolStripDropDown stripDrop = (ToolStripDropDown)e.ToolStrip;
 						if(e.Item.Enabled)
 						{
 							e.Item.ForeColor = ColorTranslator.FromWin32(MiteRex.skinMenu.TextNormal.clrText );
@@ -515,7 +515,7 @@ namespace LorlaTo
 					return rcMenu;
 				}
 			}
-			protected Rectangle GetMenuItemRect(ToolStripDropDownMenu strip , ToolStripItem item)
+			protected Rectangle GetMenuItemRect(ToolStripDropDown strip , ToolStripItem item)
 			{
 				// The rectangle spans the whole strip width and includes the vertical margins. For
 				// example, Bounds.Y 30, Margin.Top 2, height 22 and Margin.Vertical 4 give y 28
@@ -663,11 +663,13 @@ namespace LorlaTo
 						y = cControl.ClientRectangle.Bottom - cControl.Image.Height;
 					}
 					e.Graphics.DrawImage(cControl.Image,new Point(x,y));
+					formatImage.Dispose();
 				}
 				if(!cControl.Enabled)
 				{
 					//Draw the disabled text
-					e.Graphics.DrawString(cControl.Text, cControl.Font, new System.Drawing.SolidBrush(cControl.DisabledLinkColor), textRect, format);					
+					using (SolidBrush brush = new System.Drawing.SolidBrush(cControl.DisabledLinkColor))
+						e.Graphics.DrawString(cControl.Text, cControl.Font, brush, textRect, format);					
 				}
 				else
 				{
@@ -675,18 +677,21 @@ namespace LorlaTo
 					if (this.m_over == true)
 					{
 						// On hover the text is underlined unless LinkBehavior is NeverUnderline.
-						Font hover_font = new Font(cControl.Font, cControl.LinkBehavior == LinkBehavior.NeverUnderline ? FontStyle.Regular :FontStyle.Underline);
-					   e.Graphics.DrawString(cControl.Text, hover_font, new System.Drawing.SolidBrush(cControl.ActiveLinkColor), textRect, format);
+						using (Font hover_font = new Font(cControl.Font, cControl.LinkBehavior == LinkBehavior.NeverUnderline ? FontStyle.Regular :FontStyle.Underline))
+						using (SolidBrush brush = new System.Drawing.SolidBrush(cControl.ActiveLinkColor))
+					   e.Graphics.DrawString(cControl.Text, hover_font, brush, textRect, format);
 					}
 					else
 					{
 						// Without hover, only SystemDefault and AlwaysUnderline draw an underline,
 						// so HoverUnderline stays regular here.
-						Font cFont = new Font(cControl.Font,cControl.LinkBehavior == LinkBehavior.SystemDefault || cControl.LinkBehavior == LinkBehavior.AlwaysUnderline ?FontStyle.Underline : FontStyle.Regular);
 						//Draw the ctrl's text
-						e.Graphics.DrawString(cControl.Text, cFont, new System.Drawing.SolidBrush(cControl.LinkVisited == true ? cControl.VisitedLinkColor : cControl.LinkColor), textRect, format);
+						using (Font cFont = new Font(cControl.Font,cControl.LinkBehavior == LinkBehavior.SystemDefault || cControl.LinkBehavior == LinkBehavior.AlwaysUnderline ?FontStyle.Underline : FontStyle.Regular))
+						using (SolidBrush brush = new System.Drawing.SolidBrush(cControl.LinkVisited == true ? cControl.VisitedLinkColor : cControl.LinkColor))
+						e.Graphics.DrawString(cControl.Text, cFont, brush, textRect, format);
 					}
 				}
+				format.Dispose();
 			}
 		}
 	}

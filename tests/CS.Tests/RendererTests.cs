@@ -53,7 +53,8 @@ public class RendererTests
         var engine = new MiteRex();
         MiteRex.LoadSkinFile(Skin("RedStyle.rss"), "");
         Assert.Equal("System.Windows.Forms.Button", engine.GetClassNameHwnd(new Button().Handle));
-        foreach (ToolStrip strip in new ToolStrip[] { new MenuStrip(), new ToolStrip(), new StatusStrip() })
+        // A second menu strip and toolbar, as on another form, are skinned too.
+        foreach (ToolStrip strip in new ToolStrip[] { new MenuStrip(), new ToolStrip(), new StatusStrip(), new MenuStrip(), new ToolStrip() })
         {
             Assert.Equal(strip.GetType().FullName, engine.GetClassNameHwnd(strip.Handle));
             Assert.IsType<SkinRenderDotNet.CustomStatusStripRenderer>(strip.Renderer);
@@ -65,6 +66,21 @@ public class RendererTests
         {
             Assert.IsType<SkinRenderDotNet.CustomLinkLabelRenderer>(Handler(label, e).Target);
         }
+
+        // A window with no .NET control behind it gets no class name.
+        var gone = new Button();
+        IntPtr handle = gone.Handle;
+        gone.Dispose();
+        Assert.Null(engine.GetClassNameHwnd(handle));
+    }
+
+    [Fact]
+    public void EveryStateImageOfTheSkinIsRenderedNotOnlyTheFirst()
+    {
+        Skinned(new ToolStrip());
+        Skinned(new MenuStrip());
+        AssertPixel(ButtonHot, Image.FromHbitmap(MiteRex.skinToolBar.ToolBarItem[3].ImageObject), 2, 2);
+        AssertPixel(BarItemHot, Image.FromHbitmap(MiteRex.skinMenu.MenuBarItem[3].ImageObject), 2, 2);
     }
 
     /// <summary>The handler attached to a control's event.</summary>
