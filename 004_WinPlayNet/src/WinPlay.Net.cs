@@ -497,7 +497,7 @@ namespace WinPlay.Net
             Graphics graphics = e.Graphics;
             if (this.m_ImgBar != null)
             {
-                graphics.DrawImage(this.m_ImgBar, e.ClipRectangle);
+                graphics.DrawImage(this.m_ImgBar, base.ClientRectangle);
                 // The thumb is clamped inside the control before drawing, so a position computed
                 // past either end still paints at the edge.
                 if (this.m_rectThumb.X < 0f)
@@ -518,7 +518,7 @@ namespace WinPlay.Net
             else
             {
                 // With no bar image, the control paints solid black and draws no thumb or fill.
-                graphics.FillRectangle(new SolidBrush(Color.Black), base.Bounds);
+                graphics.FillRectangle(new SolidBrush(Color.Black), base.ClientRectangle);
             }
         }
 
