@@ -62,7 +62,7 @@ public class MiteRex : IMiteRex
     /// 加载Skin资源
     /// </summary>
     [DllImport("Interop.MiteRex.dll", EntryPoint = "LoadSkinFile")]
-    unsafe internal static extern bool LoadSkinFile1(String pszFileName, String pszPassWord);//本机
+    internal static extern bool NativeLoadSkinFile(String pszFileName, String pszPassWord);//本机
 
     /// <summary>
     /// Load SkinResource from exe or dll
@@ -71,7 +71,7 @@ public class MiteRex : IMiteRex
     /// if success ,return true , else return false
     ///</returns>
     [DllImport("Interop.MiteRex.dll", EntryPoint = "LoadSkinFromResource")]
-    unsafe internal static extern bool LoadSkinFromResource1(IntPtr hInstance, String pszResourceType, String pszFileName, String pszPassWord);
+    internal static extern bool NativeLoadSkinFromResource(IntPtr hInstance, String pszResourceType, String pszFileName, String pszPassWord);
 
     [DllImport("Interop.MiteRex.dll")]
     public static extern void SetWindowSkinHwnd(IntPtr hWnd, String pszName);
@@ -109,7 +109,7 @@ public class MiteRex : IMiteRex
                                     , Int32 nLeftWidth, Int32 nRightWidth, Int32 nTopHeight, Int32 nBottomHeight
                                     , bool bStretchAll, Int32 clrTrans, bool bTrans, ref RECT rectSrc);
     [DllImport("Interop.MiteRex.dll")]
-    unsafe internal static extern IntPtr GetSkinResStruct(Int32 nResType, Int32 nResID);//本机
+    internal static extern IntPtr GetSkinResStruct(Int32 nResType, Int32 nResID);//本机
 
     [DllImport("Interop.MiteRex.dll")]
     internal static extern IntPtr GetBitmapFromRes(String bmpname); //本机
@@ -148,7 +148,7 @@ public class MiteRex : IMiteRex
         // toolbar images from the newly loaded skin.
         b_skinToolBar = false;
         b_skinMenu = false;
-        return LoadSkinFile1(pszFileName, pszPassWord);
+        return NativeLoadSkinFile(pszFileName, pszPassWord);
     }
 
     /// <summary>
@@ -162,12 +162,11 @@ public class MiteRex : IMiteRex
         // Same reset as LoadSkinFile, so the images cached from the previous skin are rebuilt.
         b_skinToolBar = false;
         b_skinMenu = false;
-        return LoadSkinFromResource1(hInstance, pszResourceType, pszFileName, pszPassWord);
+        return NativeLoadSkinFromResource(hInstance, pszResourceType, pszFileName, pszPassWord);
     }
 
     private IntPtr WindowProc(IntPtr hWnd, Int32 msg, IntPtr wParam, IntPtr lParam)
     {
-        IntPtr result = IntPtr.Zero;
         // Custom message 2000: wParam carries a control handle, and the reply is that control's
         // managed class name as an ANSI string in unmanaged memory. The receiver owns that memory
         // and must free it with the HGlobal allocator.
@@ -180,8 +179,7 @@ public class MiteRex : IMiteRex
 
         // Every other message is forwarded unchanged to the procedure that was installed before
         // this one.
-        result = CallWindowProc(oldWndProc, hWnd, msg, wParam, lParam);
-        return result;
+        return CallWindowProc(oldWndProc, hWnd, msg, wParam, lParam);
     }
 
     private void SetMainHwnd(IntPtr hWnd)
@@ -216,7 +214,7 @@ public class MiteRex : IMiteRex
             {
                 // The native block for resource type 3000, ID 0, is read with the SkinMenuStrip
                 // layout, so that struct must match the native one byte for byte.
-                IntPtr pskinMenu = MiteRex.GetSkinResStruct(3000, (int)0);
+                IntPtr pskinMenu = MiteRex.GetSkinResStruct(3000, 0);
                 skinMenu = new SkinResDefine.SkinMenuStrip();
                 skinMenu = (SkinResDefine.SkinMenuStrip)Marshal.PtrToStructure(pskinMenu, skinMenu.GetType());
                 skinMenu.InstanceImage();
@@ -231,7 +229,7 @@ public class MiteRex : IMiteRex
             {
                 // Resource type 4000, ID 0, is read with the SkinToolBar layout and cached once
                 // per skin load, in the same way as the menu.
-                IntPtr pskinToolBar = MiteRex.GetSkinResStruct(4000, (int)0);
+                IntPtr pskinToolBar = MiteRex.GetSkinResStruct(4000, 0);
                 skinToolBar = new SkinResDefine.SkinToolBar();
                 skinToolBar = (SkinResDefine.SkinToolBar)Marshal.PtrToStructure(pskinToolBar, skinToolBar.GetType());
                 skinToolBar.InstanceImage();
@@ -247,16 +245,16 @@ public class MiteRex : IMiteRex
         else if (s == "System.Windows.Forms.LinkLabel")
         {
             LinkLabel LLabel = control as LinkLabel;
-            LorlaTo.SkinRenderDotNet.CustomLinkLabelRenderer statusbarrender = new LorlaTo.SkinRenderDotNet.CustomLinkLabelRenderer();
+            LorlaTo.SkinRenderDotNet.CustomLinkLabelRenderer linkLabelRenderer = new LorlaTo.SkinRenderDotNet.CustomLinkLabelRenderer();
             // Each call adds another renderer and another set of handlers. Calling twice for the
             // same label paints it twice.
-            LLabel.Paint += new PaintEventHandler(statusbarrender.OnPaint);
-            LLabel.MouseEnter += new EventHandler(statusbarrender.MouseEnter);
-            LLabel.MouseLeave += new EventHandler(statusbarrender.MouseLeave);
-            LLabel.MouseHover += new EventHandler(statusbarrender.MouseHover);
+            LLabel.Paint += new PaintEventHandler(linkLabelRenderer.OnPaint);
+            LLabel.MouseEnter += new EventHandler(linkLabelRenderer.MouseEnter);
+            LLabel.MouseLeave += new EventHandler(linkLabelRenderer.MouseLeave);
+            LLabel.MouseHover += new EventHandler(linkLabelRenderer.MouseHover);
             // The renderer keeps the label's handle so its handlers can find the control they
             // paint.
-            statusbarrender.bind = control.Handle;
+            linkLabelRenderer.bind = control.Handle;
         }
         return s;
     }
@@ -308,7 +306,6 @@ public class MiteRex : IMiteRex
         // part selected by rect is copied to the target.
         Bitmap ObjectBitmap = new Bitmap(rectAll.Width, rectAll.Height);
         Graphics objectGraph = Graphics.FromImage(ObjectBitmap);
-        String szObjectName = new String(imagebase.szImageObjectName);
         MiteRex.RECT dstRC;
         // dstRC uses rectAll's absolute Left and Top inside a bitmap that is only rectAll.Width by
         // rectAll.Height. A non-zero offset therefore shifts the image within it.
@@ -350,7 +347,6 @@ public class MiteRex : IMiteRex
 
         Bitmap ObjectBitmap = new Bitmap(rectAll.Width, rectAll.Height);
         Graphics objectGraph = Graphics.FromImage(ObjectBitmap);
-        String szObjectName = new String(imagebase.szImageObjectName);
         MiteRex.RECT dstRC;
         dstRC.Left = rectAll.Left;
         dstRC.Top = rectAll.Top;
@@ -508,7 +504,7 @@ namespace LorlaTo
             /// 20 (five bools marshalled as 4-byte BOOL) + 260 (name) = 316.
             /// </summary>
             [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Ansi, Pack = 1, Size = 316)]
-            unsafe public struct SkinImageBase
+            public struct SkinImageBase
             {
 
                 /// IntPtr
@@ -556,7 +552,6 @@ namespace LorlaTo
                     Graphics objectGraph = Graphics.FromImage(ObjectBitmap);
                     String szObjectName = new String(szImageObjectName);
                     MiteRex.RECT dstRC;
-                    dstRC = new MiteRex.RECT();
                     dstRC.Left = this.rect.Left;
                     dstRC.Top = this.rect.Top;
                     dstRC.Right = this.rect.Right;
@@ -569,7 +564,6 @@ namespace LorlaTo
                         | (this.bClientAreaStretch ? 1 : 0)) != 0;
 
                     MiteRex.RECT srcRC;
-                    srcRC = new MiteRex.RECT();
                     // Rendering starts at (0,0) with the same right and bottom edges. The image is
                     // drawn by name into the bitmap, from the origin, and the same rect is used
                     // for source and destination.
@@ -602,7 +596,7 @@ namespace LorlaTo
             /// Pack 1 must stay as they are.
             /// </summary>
             [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Ansi, Pack = 1)]
-            unsafe public struct SkinToolBar
+            public struct SkinToolBar
             {
 
                 /// uint32_t
@@ -625,19 +619,19 @@ namespace LorlaTo
                 /// Each of these arrays holds five entries. That matches the number of BUTTONSTATE
                 /// values before LAST (NORMAL to FOCUS).
                 /// </summary>
-                [MarshalAs(UnmanagedType.ByValArray, SizeConst = 5, ArraySubType = UnmanagedType.Struct)]
+                [MarshalAs(UnmanagedType.ByValArray, SizeConst = (int)BUTTONSTATE.LAST, ArraySubType = UnmanagedType.Struct)]
                 public SkinResDefine.SkinImageBase[] ToolBarItem;
 
-                [MarshalAs(UnmanagedType.ByValArray, SizeConst = 5, ArraySubType = UnmanagedType.Struct)]
+                [MarshalAs(UnmanagedType.ByValArray, SizeConst = (int)BUTTONSTATE.LAST, ArraySubType = UnmanagedType.Struct)]
                 public SkinResDefine.SkinImageBase[] DropdownLeft;
 
-                [MarshalAs(UnmanagedType.ByValArray, SizeConst = 5, ArraySubType = UnmanagedType.Struct)]
+                [MarshalAs(UnmanagedType.ByValArray, SizeConst = (int)BUTTONSTATE.LAST, ArraySubType = UnmanagedType.Struct)]
                 public SkinResDefine.SkinImageBase[] DropdownRight;
 
-                [MarshalAs(UnmanagedType.ByValArray, SizeConst = 5, ArraySubType = UnmanagedType.Struct)]
+                [MarshalAs(UnmanagedType.ByValArray, SizeConst = (int)BUTTONSTATE.LAST, ArraySubType = UnmanagedType.Struct)]
                 public SkinResDefine.SkinImageBase[] DropdownArrow;
 
-                [MarshalAs(UnmanagedType.ByValArray, SizeConst = 5, ArraySubType = UnmanagedType.I4)]
+                [MarshalAs(UnmanagedType.ByValArray, SizeConst = (int)BUTTONSTATE.LAST, ArraySubType = UnmanagedType.I4)]
                 public int[] clrArrow;
 
                 /// tagSkinImageBase
@@ -685,7 +679,7 @@ namespace LorlaTo
             /// Adding or resizing a field changes the offsets of everything after it.
             /// </summary>
             [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Ansi, Pack = 1, Size = 10180)]
-            unsafe public struct SkinMenuStrip
+            public struct SkinMenuStrip
             {
 
                 /// int
@@ -704,19 +698,19 @@ namespace LorlaTo
                 public SkinResDefine.SkinImageBase MenuBarBkInactive;
 
                 /// SkinImageBase[5]
-                [MarshalAs(UnmanagedType.ByValArray, SizeConst = 5, ArraySubType = UnmanagedType.Struct)]
+                [MarshalAs(UnmanagedType.ByValArray, SizeConst = (int)BUTTONSTATE.LAST, ArraySubType = UnmanagedType.Struct)]
                 public SkinResDefine.SkinImageBase[] MenuBarItem;
 
                 /// SkinImageBase[5]
-                [MarshalAs(UnmanagedType.ByValArray, SizeConst = 5, ArraySubType = UnmanagedType.Struct)]
+                [MarshalAs(UnmanagedType.ByValArray, SizeConst = (int)BUTTONSTATE.LAST, ArraySubType = UnmanagedType.Struct)]
                 public SkinResDefine.SkinImageBase[] MDIRestore;
 
                 /// SkinImageBase[5]
-                [MarshalAs(UnmanagedType.ByValArray, SizeConst = 5, ArraySubType = UnmanagedType.Struct)]
+                [MarshalAs(UnmanagedType.ByValArray, SizeConst = (int)BUTTONSTATE.LAST, ArraySubType = UnmanagedType.Struct)]
                 public SkinResDefine.SkinImageBase[] MDIMin;
 
                 /// SkinImageBase[5]
-                [MarshalAs(UnmanagedType.ByValArray, SizeConst = 5, ArraySubType = UnmanagedType.Struct)]
+                [MarshalAs(UnmanagedType.ByValArray, SizeConst = (int)BUTTONSTATE.LAST, ArraySubType = UnmanagedType.Struct)]
                 public SkinResDefine.SkinImageBase[] MDIClose;
 
                 /// SkinImageBase
@@ -823,7 +817,7 @@ namespace LorlaTo
                         /// separate from MiteRex.RECT, which is passed to the drawing calls.
                         /// </summary>
                         [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Ansi, Pack = 1)]
-            unsafe public struct RECT
+            public struct RECT
             {
 
                 /// Int32
@@ -845,7 +839,7 @@ namespace LorlaTo
                         /// name.
                         /// </summary>
                         [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Ansi, Pack = 1)]
-            unsafe public struct SkinFont
+            public struct SkinFont
             {
 
                 /// int32_t
@@ -893,7 +887,7 @@ namespace LorlaTo
             }
 
             [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Ansi, Pack = 1)]
-            unsafe public struct SkinResStruct
+            public struct SkinResStruct
             {
 
                 /// uint32_t
@@ -911,7 +905,7 @@ namespace LorlaTo
             /// Colours are kept as raw ints in the native representation.
             /// </summary>
             [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Ansi, Pack = 1)]
-            unsafe public struct TextStyle
+            public struct TextStyle
             {
 
                 /// int

@@ -138,16 +138,16 @@ namespace LorlaTo
 				{
 					if(e.Item.Pressed )
 					{
-						MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[1]);
+						MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.PRESS]);
 					}
 					else
 					{
-						MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[3]);
+						MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.HOT]);
 					}
 				}
 				else
 				{
-					MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[0]);
+					MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.NORMAL]);
 				}
 			}
 			protected override void OnRenderDropDownButtonBackground(ToolStripItemRenderEventArgs e)
@@ -158,16 +158,16 @@ namespace LorlaTo
 				{
 					if(e.Item.Pressed)
 					{
-						MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[1]);
+						MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.PRESS]);
 					}
 					else
 					{
-						MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[3]);
+						MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.HOT]);
 					}
 				}
 				else
 				{
-					MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[0]);
+					MiteRex.DrawImage(e.Graphics,rc,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.NORMAL]);
 				}
 			}
 			protected override void OnRenderSeparator(ToolStripSeparatorRenderEventArgs e)
@@ -198,20 +198,20 @@ namespace LorlaTo
 				{
 					if(e.Item.Pressed )
 					{
-						MiteRex.DrawImage(e.Graphics,rclt,MiteRex.skinToolBar.ToolBarItem[1]);
-						MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[1]);
+						MiteRex.DrawImage(e.Graphics,rclt,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.PRESS]);
+						MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.PRESS]);
 						MiteRex.DrawDownArrow(e.Graphics,rc,Color.Black ,MiteRex.ArrowStyle.ArrowSplitButton);
 					}
 					else
 					{
-						MiteRex.DrawImage(e.Graphics,rclt,MiteRex.skinToolBar.ToolBarItem[3]);
-						MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[3]);
+						MiteRex.DrawImage(e.Graphics,rclt,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.HOT]);
+						MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.HOT]);
 						MiteRex.DrawDownArrow(e.Graphics,rc,Color.Black ,MiteRex.ArrowStyle.ArrowSplitButton);
 					}
 				}
 				else
 				{
-					MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[0]);
+					MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.NORMAL]);
 					MiteRex.DrawDownArrow(e.Graphics,rc,Color.Black ,MiteRex.ArrowStyle.ArrowSplitButton);
 				}
 			}
@@ -226,17 +226,17 @@ namespace LorlaTo
 				{
 					if(e.Item.Pressed)
 					{
-						MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[1]);
+						MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.PRESS]);
 					}
 					else
 					{
-						MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[3]);
+						MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.HOT]);
 					}
 					MiteRex.DrawDownArrow(e.Graphics,rco,Color.Black ,MiteRex.ArrowStyle.ArrowOverflow);
 				}
 				else
 				{
-					MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[0]);
+					MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinToolBar.ToolBarItem[(int)BUTTONSTATE.NORMAL]);
 					MiteRex.DrawDownArrow(e.Graphics,rco,Color.Black ,MiteRex.ArrowStyle.ArrowOverflow);
 				}
 			}
@@ -262,10 +262,8 @@ namespace LorlaTo
 					Rectangle rc = e.AffectedBounds;
 					Rectangle rc2 = new Rectangle(rc.X,e.AffectedBounds.Y ,e.AffectedBounds.Width ,2);
 					MiteRex.DrawMenuBackGround(e.Graphics,rc2,MiteRex.skinMenu.MenuBackground ,rc1);
-					rc = e.AffectedBounds ; 
 					Rectangle rc3 = new Rectangle(rc.Right - 2,e.AffectedBounds.Y,2,e.AffectedBounds.Height);
 					MiteRex.DrawMenuBackGroundAbsPos(e.Graphics,rc3,MiteRex.skinMenu.MenuBackground ,rc1);
-					rc = e.AffectedBounds ; 
 					Rectangle rc4 = new Rectangle(rc.X ,e.AffectedBounds.Bottom-2 ,e.AffectedBounds.Width ,2);
 					MiteRex.DrawMenuBackGroundAbsPos(e.Graphics,rc4,MiteRex.skinMenu.MenuBackground ,rc1);
 					return ;
@@ -277,10 +275,8 @@ namespace LorlaTo
 				Rectangle rcMenu = e.AffectedBounds;
 				Rectangle rc22 = new Rectangle(rcMenu.X,e.AffectedBounds.Y ,e.AffectedBounds.Width ,2);
 				MiteRex.DrawMenuBackGround(e.Graphics,rc22,MiteRex.skinMenu.MenuBackground ,rc11);
-				rcMenu = e.AffectedBounds ; 
 				Rectangle rc33 = new Rectangle(rcMenu.Right - 2,e.AffectedBounds.Y,2,e.AffectedBounds.Height);
 				MiteRex.DrawMenuBackGroundAbsPos(e.Graphics,rc33,MiteRex.skinMenu.MenuBackground ,rc11);
-				rcMenu = e.AffectedBounds ; 
 				Rectangle rc44 = new Rectangle(rcMenu.X ,e.AffectedBounds.Bottom-2 ,e.AffectedBounds.Width ,2);
 				MiteRex.DrawMenuBackGroundAbsPos(e.Graphics,rc44,MiteRex.skinMenu.MenuBackground ,rc11);
 			}
@@ -376,85 +372,84 @@ namespace LorlaTo
 					// The MDI minimize, restore and close buttons are matched by their text in
 					// either language. The first match wins, so the order of these three checks
 					// matters. The skin is painted into the item's own Image rather than
-					// e.Graphics, so the item must already carry an Image. State images are used
-					// as [0] normal, [1] pressed and [3] hot.
+					// e.Graphics, so the item must already carry an Image.
 					if(e.Item.ToString().Contains("最小化") || e.Item.ToString().Contains("Min"))
 					{
 						// The target rectangle takes the size of the normal-state image rect. For
 						// example, Left 0, Right 16, Top 0, Bottom 14 gives a 16x14 area at the
 						// origin.
-						Rectangle rc = new Rectangle(0,0,MiteRex.skinMenu.MDIMin[0].rect.Right - MiteRex.skinMenu.MDIMin[0].rect.Left,MiteRex.skinMenu.MDIMin[0].rect.Bottom - MiteRex.skinMenu.MDIMin[0].rect.Top) ;
+						Rectangle rc = new Rectangle(0,0,MiteRex.skinMenu.MDIMin[(int)BUTTONSTATE.NORMAL].rect.Right - MiteRex.skinMenu.MDIMin[(int)BUTTONSTATE.NORMAL].rect.Left,MiteRex.skinMenu.MDIMin[(int)BUTTONSTATE.NORMAL].rect.Bottom - MiteRex.skinMenu.MDIMin[(int)BUTTONSTATE.NORMAL].rect.Top) ;
 						if(e.Item.Selected)
 						{
 							if(e.Item.Pressed )
 							{
 								Graphics gp = Graphics.FromImage(e.Item.Image);
-								MiteRex.DrawImage(gp,rc,MiteRex.skinMenu.MDIMin[1]);
+								MiteRex.DrawImage(gp,rc,MiteRex.skinMenu.MDIMin[(int)BUTTONSTATE.PRESS]);
 								gp.Dispose();
 							}
 							else
 							{
 								Graphics gh = Graphics.FromImage(e.Item.Image);
-								MiteRex.DrawImage(gh,rc,MiteRex.skinMenu.MDIMin[3]);
+								MiteRex.DrawImage(gh,rc,MiteRex.skinMenu.MDIMin[(int)BUTTONSTATE.HOT]);
 								gh.Dispose();
 							}
 						}
 						else
 						{
 							Graphics g = Graphics.FromImage(e.Item.Image);
-							MiteRex.DrawImage(g,rc,MiteRex.skinMenu.MDIMin[0]);
+							MiteRex.DrawImage(g,rc,MiteRex.skinMenu.MDIMin[(int)BUTTONSTATE.NORMAL]);
 							g.Dispose();
 						}
 						return ;
 					}
 					if(e.Item.ToString().Contains("还原") || e.Item.ToString().Contains("Restore"))
 					{
-						Rectangle rc = new Rectangle(0,0,MiteRex.skinMenu.MDIRestore[0].rect.Right - MiteRex.skinMenu.MDIRestore[0].rect.Left,MiteRex.skinMenu.MDIRestore[0].rect.Bottom - MiteRex.skinMenu.MDIRestore[0].rect.Top) ;
+						Rectangle rc = new Rectangle(0,0,MiteRex.skinMenu.MDIRestore[(int)BUTTONSTATE.NORMAL].rect.Right - MiteRex.skinMenu.MDIRestore[(int)BUTTONSTATE.NORMAL].rect.Left,MiteRex.skinMenu.MDIRestore[(int)BUTTONSTATE.NORMAL].rect.Bottom - MiteRex.skinMenu.MDIRestore[(int)BUTTONSTATE.NORMAL].rect.Top) ;
 						if(e.Item.Selected)
 						{
 							if(e.Item.Pressed )
 							{
 								Graphics g1 = Graphics.FromImage(e.Item.Image);
-								MiteRex.DrawImage(g1,rc,MiteRex.skinMenu.MDIRestore[1]);
+								MiteRex.DrawImage(g1,rc,MiteRex.skinMenu.MDIRestore[(int)BUTTONSTATE.PRESS]);
 								g1.Dispose();
 							}
 							else
 							{
 								Graphics g1 = Graphics.FromImage(e.Item.Image);
-								MiteRex.DrawImage(g1,rc,MiteRex.skinMenu.MDIRestore[3]);
+								MiteRex.DrawImage(g1,rc,MiteRex.skinMenu.MDIRestore[(int)BUTTONSTATE.HOT]);
 								g1.Dispose();
 							}
 						}
 						else
 						{
 							Graphics g1 = Graphics.FromImage(e.Item.Image);
-							MiteRex.DrawImage(g1,rc,MiteRex.skinMenu.MDIRestore[0]);
+							MiteRex.DrawImage(g1,rc,MiteRex.skinMenu.MDIRestore[(int)BUTTONSTATE.NORMAL]);
 							g1.Dispose();
 						}
 						return ;
 					}
 					if(e.Item.ToString().Contains("关闭") || e.Item.ToString().Contains("Close"))
 					{
-						Rectangle rc = new Rectangle(0,0,MiteRex.skinMenu.MDIClose[0].rect.Right - MiteRex.skinMenu.MDIClose[0].rect.Left,MiteRex.skinMenu.MDIClose[0].rect.Bottom - MiteRex.skinMenu.MDIClose[0].rect.Top) ;
+						Rectangle rc = new Rectangle(0,0,MiteRex.skinMenu.MDIClose[(int)BUTTONSTATE.NORMAL].rect.Right - MiteRex.skinMenu.MDIClose[(int)BUTTONSTATE.NORMAL].rect.Left,MiteRex.skinMenu.MDIClose[(int)BUTTONSTATE.NORMAL].rect.Bottom - MiteRex.skinMenu.MDIClose[(int)BUTTONSTATE.NORMAL].rect.Top) ;
 						if(e.Item.Selected)
 						{
 							if(e.Item.Pressed )
 							{
 								Graphics g2 = Graphics.FromImage(e.Item.Image);
-								MiteRex.DrawImage(g2,rc,MiteRex.skinMenu.MDIClose[1]);
+								MiteRex.DrawImage(g2,rc,MiteRex.skinMenu.MDIClose[(int)BUTTONSTATE.PRESS]);
 								g2.Dispose();
 							}	
 							else
 							{	
 								Graphics g2 = Graphics.FromImage(e.Item.Image);
-								MiteRex.DrawImage(g2,rc,MiteRex.skinMenu.MDIClose[3]);
+								MiteRex.DrawImage(g2,rc,MiteRex.skinMenu.MDIClose[(int)BUTTONSTATE.HOT]);
 								g2.Dispose();
 							}
 						}
 						else
 						{
 							Graphics g2 = Graphics.FromImage(e.Item.Image);
-							MiteRex.DrawImage(g2,rc,MiteRex.skinMenu.MDIClose[0]);
+							MiteRex.DrawImage(g2,rc,MiteRex.skinMenu.MDIClose[(int)BUTTONSTATE.NORMAL]);
 							g2.Dispose();
 						}
 						return ;
@@ -469,18 +464,18 @@ namespace LorlaTo
 						if(e.Item.Pressed)
 						{
 							e.Item.ForeColor = System.Drawing.ColorTranslator.FromWin32(MiteRex.skinMenu.TextNormal.clrText) ;
-							MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinMenu.MenuBarItem[1]);
+							MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinMenu.MenuBarItem[(int)BUTTONSTATE.PRESS]);
 						}
 						else
 						{
 							e.Item.ForeColor = System.Drawing.ColorTranslator.FromWin32(MiteRex.skinMenu.TextNormal.clrText) ;
-							MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinMenu.MenuBarItem[3]);
+							MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinMenu.MenuBarItem[(int)BUTTONSTATE.HOT]);
 						}
 					}
 					else
 					{
 						e.Item.ForeColor = System.Drawing.ColorTranslator.FromWin32(MiteRex.skinMenu.TextNormal.clrText) ;
-						MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinMenu.MenuBarItem[0]);
+						MiteRex.DrawImage(e.Graphics,rco,MiteRex.skinMenu.MenuBarItem[(int)BUTTONSTATE.NORMAL]);
 					}
 				}
 			}
@@ -674,7 +669,7 @@ namespace LorlaTo
 				else
 				{
 					//Check whether the mouse is over the control
-					if (this.m_over == true)
+					if (this.m_over)
 					{
 						// On hover the text is underlined unless LinkBehavior is NeverUnderline.
 						using (Font hover_font = new Font(cControl.Font, cControl.LinkBehavior == LinkBehavior.NeverUnderline ? FontStyle.Regular :FontStyle.Underline))
@@ -687,7 +682,7 @@ namespace LorlaTo
 						// so HoverUnderline stays regular here.
 						//Draw the ctrl's text
 						using (Font cFont = new Font(cControl.Font,cControl.LinkBehavior == LinkBehavior.SystemDefault || cControl.LinkBehavior == LinkBehavior.AlwaysUnderline ?FontStyle.Underline : FontStyle.Regular))
-						using (SolidBrush brush = new System.Drawing.SolidBrush(cControl.LinkVisited == true ? cControl.VisitedLinkColor : cControl.LinkColor))
+						using (SolidBrush brush = new System.Drawing.SolidBrush(cControl.LinkVisited ? cControl.VisitedLinkColor : cControl.LinkColor))
 						e.Graphics.DrawString(cControl.Text, cFont, brush, textRect, format);
 					}
 				}
