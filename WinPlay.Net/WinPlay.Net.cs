@@ -263,9 +263,7 @@ namespace WinPlay.Net
             this.notifyIcon1.Text = "Lorlato WinPlay.Net";
             this.notifyIcon1.Visible = true;
             this.notifyIcon1.MouseDoubleClick += new MouseEventHandler(this.notifyIcon1_MouseDoubleClick);
-            ToolStripItemCollection items = this.contextMenuStrip1.Items;
-            ToolStripItem[] toolStripItems = new ToolStripItem[] { this.aboutWinPlayNetToolStripMenuItem, this.httpwwwlorlatocomToolStripMenuItem };
-            items.AddRange(toolStripItems);
+            this.contextMenuStrip1.Items.AddRange(new ToolStripItem[] { this.aboutWinPlayNetToolStripMenuItem, this.httpwwwlorlatocomToolStripMenuItem });
             this.contextMenuStrip1.Name = "contextMenuStrip1";
             this.contextMenuStrip1.Size = new Size(0xe3, 0x30);
             this.contextMenuStrip1.Text = "关于";
@@ -510,7 +508,7 @@ namespace WinPlay.Net
                 }
                 // The source rectangle picks the frame by mouse state: with a 10-pixel frame, Down
                 // (2) reads from x = 20 and Over (1) reads from x = 10.
-                graphics.DrawImage(this.m_ImgThumb, new RectangleF(this.m_rectThumb.X, this.m_rectThumb.Y, this.m_rectThumb.Width, this.m_rectThumb.Height), new RectangleF(this.m_rectThumb.Width * ((int) this.state), 0f, this.m_rectThumb.Width, this.m_rectThumb.Height), GraphicsUnit.Pixel);
+                graphics.DrawImage(this.m_ImgThumb, this.m_rectThumb, new RectangleF(this.m_rectThumb.Width * ((int) this.state), 0f, this.m_rectThumb.Width, this.m_rectThumb.Height), GraphicsUnit.Pixel);
                 // The fill covers the track from 0 up to the thumb's left edge, so the filled
                 // length follows the thumb position.
                 graphics.DrawImage(this.m_ImgFill, new RectangleF(0f, this.m_rectThumb.Y, this.m_rectThumb.Left, this.m_rectThumb.Height), new RectangleF(0f, this.m_rectThumb.Y, this.m_rectThumb.Left, this.m_rectThumb.Height), GraphicsUnit.Pixel);
@@ -525,7 +523,7 @@ namespace WinPlay.Net
         private void SliderNet_MouseDown(object sender, MouseEventArgs e)
         {
             RectangleF thumb = new RectangleF(this.m_rectThumb.X, 0f, this.m_rectThumb.Width, this.m_rectThumb.Height);
-            if (thumb.Contains((float) e.X, (float) e.Y))
+            if (thumb.Contains(e.X, e.Y))
             {
                 // This keeps where inside the thumb it was grabbed, so dragging keeps the same
                 // offset under the pointer.
@@ -542,8 +540,7 @@ namespace WinPlay.Net
                 // 282-pixel bar with a 10-pixel thumb and Max 100 gives 272 / 99 ≈ 2.75, so a
                 // click at x = 55 maps to position 20.
                 float unit = (base.Width - this.m_rectThumb.Width) / (this.m_max - 1);
-                float pos = e.X;
-                pos /= unit;
+                float pos = e.X / unit;
                 // A click outside the thumb centres the thumb on the computed point, because
                 // SetPos subtracts ptOrg.X from the offset.
                 this.ptOrg.X = this.m_rectThumb.Width / 2f;
@@ -558,7 +555,7 @@ namespace WinPlay.Net
             {
                 this.state = MouseState.Down;
             }
-            else if (this.m_rectThumb.Contains((float) e.X, (float) e.Y))
+            else if (this.m_rectThumb.Contains(e.X, e.Y))
             {
                 this.state = MouseState.Over;
             }
@@ -574,8 +571,7 @@ namespace WinPlay.Net
             if (this.m_drag)
             {
                 float unit = (base.Width - this.m_rectThumb.Width) / (this.m_max - 1);
-                float pos = e.X;
-                pos /= unit;
+                float pos = e.X / unit;
                 if ((pos != this.m_position) && ((pos - this.ptOrg.X + this.m_rectThumb.Width) < base.Width))
                 {
                     this.SetPos(pos);
@@ -585,7 +581,7 @@ namespace WinPlay.Net
             {
                 this.state = MouseState.Down;
             }
-            else if (this.m_rectThumb.Contains((float) e.X, (float) e.Y))
+            else if (this.m_rectThumb.Contains(e.X, e.Y))
             {
                 this.state = MouseState.Over;
             }
@@ -604,8 +600,7 @@ namespace WinPlay.Net
             {
                 return;
             }
-            float offset = (base.Width - this.m_rectThumb.Width) / (this.m_max - 1);
-            offset *= Num;
+            float offset = (base.Width - this.m_rectThumb.Width) / (this.m_max - 1) * Num;
             this.m_rectThumb.X = offset - this.ptOrg.X;
             this.m_rectThumb.Y = 0f;
             // The stored position is truncated, while the thumb is placed from the unrounded
@@ -627,7 +622,7 @@ namespace WinPlay.Net
             {
                 this.state = MouseState.Down;
             }
-            else if (this.m_rectThumb.Contains((float) e.X, (float) e.Y))
+            else if (this.m_rectThumb.Contains(e.X, e.Y))
             {
                 this.state = MouseState.Over;
             }
