@@ -32,7 +32,7 @@ Partial Class Form1
 		Dim resources As New System.ComponentModel.ComponentResourceManager(GetType(Form1))
 		Me.menuStrip1 = New System.Windows.Forms.MenuStrip()
 		Me.fileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-		Me.newtCtrlNToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+		Me.newToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.toolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
 		Me.allControlsTestToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.skinColorizeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -50,10 +50,10 @@ Partial Class Form1
 		Me.subItem2ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.subItem3ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.toolStripComboBox2 = New System.Windows.Forms.ToolStripComboBox()
-		Me.ddddToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-		Me.rToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-		Me.rToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-		Me.rToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
+		Me.skinToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+		Me.coolorangerssToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+		Me.aresrssToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+		Me.jarilorssToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.thallOSrssToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.toolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
 		Me.toolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
@@ -65,14 +65,14 @@ Partial Class Form1
 		Me.dropdownItem4ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
 		Me.dropdownItem1ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
 		Me.openFileDialog1 = New System.Windows.Forms.OpenFileDialog()
-		Me.ssss = New System.Windows.Forms.StatusStrip()
+		Me.statusStrip1 = New System.Windows.Forms.StatusStrip()
 		Me.toolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
 		Me.toolStripProgressBar2 = New System.Windows.Forms.ToolStripProgressBar()
 		Me.toolStripDropDownButton2 = New System.Windows.Forms.ToolStripDropDownButton()
 		Me.dropdownItem5ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
 		Me.toolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
 		Me.timer1 = New System.Windows.Forms.Timer(Me.components)
-		Me.MMM = New System.Windows.Forms.ToolStrip()
+		Me.toolStrip1 = New System.Windows.Forms.ToolStrip()
 		Me.toolStripButton1 = New System.Windows.Forms.ToolStripButton()
 		Me.打开OToolStripButton = New System.Windows.Forms.ToolStripButton()
 		Me.打印PToolStripButton = New System.Windows.Forms.ToolStripButton()
@@ -103,15 +103,15 @@ Partial Class Form1
 		Me.toolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
 		Me.toolStripLabel1 = New System.Windows.Forms.ToolStripLabel()
 		Me.menuStrip1.SuspendLayout()
-		Me.ssss.SuspendLayout()
-		Me.MMM.SuspendLayout()
+		Me.statusStrip1.SuspendLayout()
+		Me.toolStrip1.SuspendLayout()
 		Me.SuspendLayout()
 		' 
 		' menuStrip1
 		' 
 		Me.menuStrip1.BackColor = System.Drawing.SystemColors.Control
 		Me.menuStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Visible
-		Me.menuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.fileToolStripMenuItem, Me.windowToolStripMenuItem, Me.ddddToolStripMenuItem, Me.helpToolStripMenuItem})
+		Me.menuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.fileToolStripMenuItem, Me.windowToolStripMenuItem, Me.skinToolStripMenuItem, Me.helpToolStripMenuItem})
 		Me.menuStrip1.Location = New System.Drawing.Point(0, 0)
 		Me.menuStrip1.MdiWindowListItem = Me.windowToolStripMenuItem
 		Me.menuStrip1.Name = "menuStrip1"
@@ -124,19 +124,19 @@ Partial Class Form1
 		' fileToolStripMenuItem
 		' 
 		Me.fileToolStripMenuItem.BackColor = System.Drawing.SystemColors.Control
-		Me.fileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.newtCtrlNToolStripMenuItem, Me.toolStripSeparator5, Me.allControlsTestToolStripMenuItem, Me.skinColorizeToolStripMenuItem, Me.toolStripMenuItem1, Me.exitToolStripMenuItem})
+		Me.fileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.newToolStripMenuItem, Me.toolStripSeparator5, Me.allControlsTestToolStripMenuItem, Me.skinColorizeToolStripMenuItem, Me.toolStripMenuItem1, Me.exitToolStripMenuItem})
 		Me.fileToolStripMenuItem.ForeColor = System.Drawing.Color.Lime
 		Me.fileToolStripMenuItem.Name = "fileToolStripMenuItem"
 		Me.fileToolStripMenuItem.Size = New System.Drawing.Size(41, 22)
 		Me.fileToolStripMenuItem.Text = "&File"
 		' 
-		' newtCtrlNToolStripMenuItem
+		' newToolStripMenuItem
 		' 
-		Me.newtCtrlNToolStripMenuItem.Name = "newtCtrlNToolStripMenuItem"
-		Me.newtCtrlNToolStripMenuItem.Padding = New System.Windows.Forms.Padding(0)
-		Me.newtCtrlNToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-		Me.newtCtrlNToolStripMenuItem.Size = New System.Drawing.Size(172, 20)
-		Me.newtCtrlNToolStripMenuItem.Text = "&New"
+		Me.newToolStripMenuItem.Name = "newToolStripMenuItem"
+		Me.newToolStripMenuItem.Padding = New System.Windows.Forms.Padding(0)
+		Me.newToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+		Me.newToolStripMenuItem.Size = New System.Drawing.Size(172, 20)
+		Me.newToolStripMenuItem.Text = "&New"
 		' 
 		' toolStripSeparator5
 		' 
@@ -244,30 +244,30 @@ Partial Class Form1
 		Me.toolStripComboBox2.Name = "toolStripComboBox2"
 		Me.toolStripComboBox2.Size = New System.Drawing.Size(121, 20)
 		' 
-		' ddddToolStripMenuItem
+		' skinToolStripMenuItem
 		' 
-		Me.ddddToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.rToolStripMenuItem, Me.rToolStripMenuItem1, Me.rToolStripMenuItem2, Me.thallOSrssToolStripMenuItem, Me.toolStripSeparator6, Me.toolStripMenuItem4})
-		Me.ddddToolStripMenuItem.Name = "ddddToolStripMenuItem"
-		Me.ddddToolStripMenuItem.Size = New System.Drawing.Size(41, 22)
-		Me.ddddToolStripMenuItem.Text = "&Skin"
+		Me.skinToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.coolorangerssToolStripMenuItem, Me.aresrssToolStripMenuItem, Me.jarilorssToolStripMenuItem, Me.thallOSrssToolStripMenuItem, Me.toolStripSeparator6, Me.toolStripMenuItem4})
+		Me.skinToolStripMenuItem.Name = "skinToolStripMenuItem"
+		Me.skinToolStripMenuItem.Size = New System.Drawing.Size(41, 22)
+		Me.skinToolStripMenuItem.Text = "&Skin"
 		' 
-		' rToolStripMenuItem
+		' coolorangerssToolStripMenuItem
 		' 
-		Me.rToolStripMenuItem.Name = "rToolStripMenuItem"
-		Me.rToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
-		Me.rToolStripMenuItem.Text = "Coolorange.rss"
+		Me.coolorangerssToolStripMenuItem.Name = "coolorangerssToolStripMenuItem"
+		Me.coolorangerssToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
+		Me.coolorangerssToolStripMenuItem.Text = "Coolorange.rss"
 		' 
-		' rToolStripMenuItem1
+		' aresrssToolStripMenuItem
 		' 
-		Me.rToolStripMenuItem1.Name = "rToolStripMenuItem1"
-		Me.rToolStripMenuItem1.Size = New System.Drawing.Size(154, 22)
-		Me.rToolStripMenuItem1.Text = "Ares.rss"
+		Me.aresrssToolStripMenuItem.Name = "aresrssToolStripMenuItem"
+		Me.aresrssToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
+		Me.aresrssToolStripMenuItem.Text = "Ares.rss"
 		' 
-		' rToolStripMenuItem2
+		' jarilorssToolStripMenuItem
 		' 
-		Me.rToolStripMenuItem2.Name = "rToolStripMenuItem2"
-		Me.rToolStripMenuItem2.Size = New System.Drawing.Size(154, 22)
-		Me.rToolStripMenuItem2.Text = "jarilo.rss"
+		Me.jarilorssToolStripMenuItem.Name = "jarilorssToolStripMenuItem"
+		Me.jarilorssToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
+		Me.jarilorssToolStripMenuItem.Text = "jarilo.rss"
 		' 
 		' thallOSrssToolStripMenuItem
 		' 
@@ -337,14 +337,14 @@ Partial Class Form1
 		' 
 		Me.openFileDialog1.FileName = "openFileDialog1"
 		' 
-		' ssss
+		' statusStrip1
 		' 
-		Me.ssss.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolStripStatusLabel1, Me.toolStripProgressBar2, Me.toolStripDropDownButton2, Me.toolStripStatusLabel2})
-		Me.ssss.Location = New System.Drawing.Point(0, 363)
-		Me.ssss.Name = "ssss"
-		Me.ssss.Size = New System.Drawing.Size(526, 22)
-		Me.ssss.TabIndex = 6
-		Me.ssss.Text = "oooo"
+		Me.statusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolStripStatusLabel1, Me.toolStripProgressBar2, Me.toolStripDropDownButton2, Me.toolStripStatusLabel2})
+		Me.statusStrip1.Location = New System.Drawing.Point(0, 363)
+		Me.statusStrip1.Name = "statusStrip1"
+		Me.statusStrip1.Size = New System.Drawing.Size(526, 22)
+		Me.statusStrip1.TabIndex = 6
+		Me.statusStrip1.Text = "oooo"
 		' 
 		' toolStripStatusLabel1
 		' 
@@ -387,19 +387,19 @@ Partial Class Form1
 		Me.timer1.Enabled = True
 		Me.timer1.Interval = 500
 		' 
-		' MMM
+		' toolStrip1
 		' 
-		Me.MMM.AllowItemReorder = True
-		Me.MMM.AllowMerge = False
-		Me.MMM.BackColor = System.Drawing.SystemColors.Control
-		Me.MMM.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolStripButton1, Me.打开OToolStripButton, Me.打印PToolStripButton, Me.toolStripSeparator1, Me.toolStripButton2, Me.toolStripSeparator3, Me.toolStripButton4, Me.toolStripSeparator2, Me.toolStripDropDownButton1, Me.toolStripButton5, Me.toolStripSplitButton1, Me.toolStripSeparator, Me.帮助LToolStripButton, Me.toolStripButton6, Me.toolStripTextBox1, Me.toolStripSeparator7, Me.toolStripLabel1})
-		Me.MMM.Location = New System.Drawing.Point(0, 24)
-		Me.MMM.Name = "MMM"
-		Me.MMM.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
-		Me.MMM.Size = New System.Drawing.Size(526, 25)
-		Me.MMM.TabIndex = 7
-		Me.MMM.TabStop = True
-		Me.MMM.Text = "xxxx"
+		Me.toolStrip1.AllowItemReorder = True
+		Me.toolStrip1.AllowMerge = False
+		Me.toolStrip1.BackColor = System.Drawing.SystemColors.Control
+		Me.toolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolStripButton1, Me.打开OToolStripButton, Me.打印PToolStripButton, Me.toolStripSeparator1, Me.toolStripButton2, Me.toolStripSeparator3, Me.toolStripButton4, Me.toolStripSeparator2, Me.toolStripDropDownButton1, Me.toolStripButton5, Me.toolStripSplitButton1, Me.toolStripSeparator, Me.帮助LToolStripButton, Me.toolStripButton6, Me.toolStripTextBox1, Me.toolStripSeparator7, Me.toolStripLabel1})
+		Me.toolStrip1.Location = New System.Drawing.Point(0, 24)
+		Me.toolStrip1.Name = "toolStrip1"
+		Me.toolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+		Me.toolStrip1.Size = New System.Drawing.Size(526, 25)
+		Me.toolStrip1.TabIndex = 7
+		Me.toolStrip1.TabStop = True
+		Me.toolStrip1.Text = "xxxx"
 		' 
 		' toolStripButton1
 		' 
@@ -451,7 +451,7 @@ Partial Class Form1
 		Me.toolStripButton4.Font = New System.Drawing.Font("宋体", 9F)
 		Me.toolStripButton4.ForeColor = System.Drawing.Color.Black
 		Me.toolStripButton4.Image = CType(resources.GetObject("toolStripButton4.Image"), System.Drawing.Image)
-		Me.toolStripButton4.ImageTransparentColor = System.Drawing.Color.FromArgb(CInt(Fix(CByte(64))), CInt(Fix(CByte(64))), CInt(Fix(CByte(64))))
+		Me.toolStripButton4.ImageTransparentColor = System.Drawing.Color.FromArgb(64, 64, 64)
 		Me.toolStripButton4.Name = "toolStripButton4"
 		Me.toolStripButton4.Size = New System.Drawing.Size(85, 22)
 		Me.toolStripButton4.Text = "ChangeSkin"
@@ -601,7 +601,7 @@ Partial Class Form1
 		' toolStripLabel1
 		' 
 		Me.toolStripLabel1.Font = New System.Drawing.Font("宋体", 9F, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
-		Me.toolStripLabel1.ForeColor = System.Drawing.Color.FromArgb(CInt(Fix(CByte(192))), CInt(Fix(CByte(0))), CInt(Fix(CByte(192))))
+		Me.toolStripLabel1.ForeColor = System.Drawing.Color.FromArgb(192, 0, 192)
 		Me.toolStripLabel1.IsLink = True
 		Me.toolStripLabel1.Name = "toolStripLabel1"
 		Me.toolStripLabel1.Size = New System.Drawing.Size(161, 12)
@@ -612,24 +612,24 @@ Partial Class Form1
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(6F, 12F)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.ClientSize = New System.Drawing.Size(526, 385)
-		Me.Controls.Add(Me.MMM)
+		Me.Controls.Add(Me.toolStrip1)
 		Me.Controls.Add(Me.menuStrip1)
-		Me.Controls.Add(Me.ssss)
+		Me.Controls.Add(Me.statusStrip1)
 		Me.IsMdiContainer = True
 		Me.Name = "Form1"
 		Me.Text = "Form1"
 		Me.menuStrip1.ResumeLayout(False)
 		Me.menuStrip1.PerformLayout()
-		Me.ssss.ResumeLayout(False)
-		Me.ssss.PerformLayout()
-		Me.MMM.ResumeLayout(False)
-		Me.MMM.PerformLayout()
+		Me.statusStrip1.ResumeLayout(False)
+		Me.statusStrip1.PerformLayout()
+		Me.toolStrip1.ResumeLayout(False)
+		Me.toolStrip1.PerformLayout()
 		Me.ResumeLayout(False)
 		Me.PerformLayout()
 	End Sub
 	Private WithEvents menuStrip1 As System.Windows.Forms.MenuStrip
 	Private WithEvents fileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-	Private WithEvents newtCtrlNToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+	Private WithEvents newToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 	Private WithEvents toolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
 	Private WithEvents allControlsTestToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 	Private WithEvents skinColorizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -647,10 +647,10 @@ Partial Class Form1
 	Private WithEvents subItem2ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 	Private WithEvents subItem3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 	Private WithEvents toolStripComboBox2 As System.Windows.Forms.ToolStripComboBox
-	Private WithEvents ddddToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-	Private WithEvents rToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-	Private WithEvents rToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-	Private WithEvents rToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+	Private WithEvents skinToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+	Private WithEvents coolorangerssToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+	Private WithEvents aresrssToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+	Private WithEvents jarilorssToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 	Private WithEvents thallOSrssToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 	Private WithEvents toolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
 	Private WithEvents toolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
@@ -662,14 +662,14 @@ Partial Class Form1
 	Private WithEvents dropdownItem4ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
 	Private WithEvents dropdownItem1ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
 	Private WithEvents openFileDialog1 As System.Windows.Forms.OpenFileDialog
-	Private WithEvents ssss As System.Windows.Forms.StatusStrip
+	Private WithEvents statusStrip1 As System.Windows.Forms.StatusStrip
 	Private WithEvents toolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
 	Private WithEvents toolStripProgressBar2 As System.Windows.Forms.ToolStripProgressBar
 	Private WithEvents toolStripDropDownButton2 As System.Windows.Forms.ToolStripDropDownButton
 	Private WithEvents dropdownItem5ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
 	Private WithEvents toolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
 	Private WithEvents timer1 As System.Windows.Forms.Timer
-	Private WithEvents MMM As System.Windows.Forms.ToolStrip
+	Private WithEvents toolStrip1 As System.Windows.Forms.ToolStrip
 	Private WithEvents toolStripButton1 As System.Windows.Forms.ToolStripButton
 	Private WithEvents 打开OToolStripButton As System.Windows.Forms.ToolStripButton
 	Private WithEvents 打印PToolStripButton As System.Windows.Forms.ToolStripButton

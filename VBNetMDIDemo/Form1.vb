@@ -10,7 +10,7 @@ Public Partial Class Form1
 	Private Sub toolStripButton4_Click(sender As Object, e As EventArgs) Handles toolStripButton4.Click, toolStripMenuItem4.Click
 		' Cleared so a cancelled dialog leaves it empty and no theme loads.
 		Me.openFileDialog1.FileName = ""
-		Dim path As Object = Application.StartupPath
+		Dim path As String = Application.StartupPath
 		' Drops the last three characters: "C:\App\bin" becomes "C:\App\skin".
 		Me.openFileDialog1.InitialDirectory = path.Substring(0, path.Length - 3) + "skin"
 		Me.openFileDialog1.ShowDialog()
@@ -19,7 +19,7 @@ Public Partial Class Form1
 		End If
 	End Sub
 
-	Private Sub newtCtrlNToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles newtCtrlNToolStripMenuItem.Click, toolStripButton1.Click
+	Private Sub newToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles newToolStripMenuItem.Click, toolStripButton1.Click
 		Dim child As New Form()
 		child.MdiParent = Me
 		child.Show()
@@ -42,7 +42,7 @@ Public Partial Class Form1
 	End Sub
 
 	' Each item of the Skin menu is named after a skin file in the folder that ChangeSkin opens.
-	Private Sub rToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles rToolStripMenuItem.Click, rToolStripMenuItem1.Click, rToolStripMenuItem2.Click, thallOSrssToolStripMenuItem.Click
+	Private Sub skinFileMenuItem_Click(sender As Object, e As EventArgs) Handles coolorangerssToolStripMenuItem.Click, aresrssToolStripMenuItem.Click, jarilorssToolStripMenuItem.Click, thallOSrssToolStripMenuItem.Click
 		Dim path As String = Application.StartupPath
 		MiteRex.LoadSkinFile(IO.Path.Combine(path.Substring(0, path.Length - 3) + "skin", CType(sender, ToolStripItem).Text), "")
 	End Sub

@@ -44,7 +44,7 @@ Public Class MdiDemoTests
     Sub NewMakesEmptyChildWindowsThatTheWindowMenuArranges()
         Using form As New Form1()
             form.Show()
-            Click(form, "newtCtrlNToolStripMenuItem")
+            Click(form, "newToolStripMenuItem")
             Click(form, "toolStripButton1")
             Dim children As Form() = form.MdiChildren
             Assert.Equal(2, children.Length)
@@ -74,7 +74,7 @@ Public Class MdiDemoTests
     Sub SkinMenuLoadsEachNamedSkinFromTheSkinFolder()
         Using form As New Form1()
             form.Show()
-            For Each skin In {("rToolStripMenuItem", 0), ("rToolStripMenuItem1", &HF0E8E0), ("thallOSrssToolStripMenuItem", &HF5E5F3), ("rToolStripMenuItem2", &HFFFFFF)}
+            For Each skin In {("coolorangerssToolStripMenuItem", 0), ("aresrssToolStripMenuItem", &HF0E8E0), ("thallOSrssToolStripMenuItem", &HF5E5F3), ("jarilorssToolStripMenuItem", &HFFFFFF)}
                 Click(form, skin.Item1)
                 Assert.Equal(skin.Item2, LoadedTextColour())
             Next
