@@ -257,8 +257,7 @@ namespace LorlaTo
 				}
 				if(e.ToolStrip is ToolStripOverflow)
 				{
-					ToolStripOverflow item = (ToolStripOverflow)e.ToolStrip;
-					Rectangle rc1 = GetMenuBackGroundRect(item);
+					Rectangle rc1 = GetMenuBackGroundRect(e.ToolStrip);
 					Rectangle rc = e.AffectedBounds;
 					Rectangle rc2 = new Rectangle(rc.X,e.AffectedBounds.Y ,e.AffectedBounds.Width ,2);
 					MiteRex.DrawMenuBackGround(e.Graphics,rc2,MiteRex.skinMenu.MenuBackground ,rc1);
@@ -306,7 +305,6 @@ namespace LorlaTo
 						
 						ToolStripDropDown stripDrop =  (ToolStripDropDown)e.ToolStrip;
 						Rectangle rcb = GetMenuBackGroundRect(stripDrop);
-						Rectangle rc = GetMenuItemRect(stripDrop,e.Item);
 						ToolStripItem item = e.Item;
 						if(item.GetType() == typeof(ToolStripSeparator) || item.GetType().BaseType == typeof(ToolStripControlHost))
 						{
@@ -501,13 +499,11 @@ namespace LorlaTo
 				{
 					// Needs at least one item, because Items[0] throws on an empty menu. The
 					// background starts at the first item's X, not at 0.
-					Rectangle rcMenu = new Rectangle(strip.Items[0].Bounds.X , 0,strip.Width,strip.Height);
-					return rcMenu ;
+					return new Rectangle(strip.Items[0].Bounds.X , 0,strip.Width,strip.Height);
 				}
 				else
 				{
-					Rectangle rcMenu = new Rectangle(strip.Left  , 0,strip.Width ,strip.Height);
-					return rcMenu;
+					return new Rectangle(strip.Left  , 0,strip.Width ,strip.Height);
 				}
 			}
 			protected Rectangle GetMenuItemRect(ToolStripDropDown strip , ToolStripItem item)
@@ -515,8 +511,7 @@ namespace LorlaTo
 				// The rectangle spans the whole strip width and includes the vertical margins. For
 				// example, Bounds.Y 30, Margin.Top 2, height 22 and Margin.Vertical 4 give y 28
 				// and height 26.
-				Rectangle itemRect = new Rectangle(0,item.Bounds.Y - item.Margin.Top ,strip.Width ,item.Bounds.Height + item.Margin.Vertical );
-				return itemRect;
+				return new Rectangle(0,item.Bounds.Y - item.Margin.Top ,strip.Width ,item.Bounds.Height + item.Margin.Vertical );
 			}
 		}
 	
